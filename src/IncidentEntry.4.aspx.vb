@@ -6,8 +6,8 @@ Imports System.Web.UI
 Imports System.Web.UI.HtmlControls
 Imports System.Data
 Imports System.Web.UI.WebControls
-Imports Cylaza.Mediware.CAS.Core
-Imports Cylaza.Mediware.CAS.Domain
+Imports Cylaza.Sysatro.CAS.Core
+Imports Cylaza.Sysatro.CAS.Domain
 Partial Class Quality_IncidentEntry
     Inherits System.Web.UI.Page
 
@@ -297,8 +297,8 @@ Partial Class Quality_IncidentEntry
         dtAttach.Columns.Add("FileName")
         dtAttach.Columns.Add("VirtualPath")
         Try
-            Dim obj_BLLSettings As New Cylaza.Mediware.CAS.Domain.SettingsBLL
-            Dim obj_Dto_Settings As New Cylaza.Mediware.CAS.Core.HospitalSettingsDto
+            Dim obj_BLLSettings As New Cylaza.Sysatro.CAS.Domain.SettingsBLL
+            Dim obj_Dto_Settings As New Cylaza.Sysatro.CAS.Core.HospitalSettingsDto
             obj_Dto_Settings = obj_BLLSettings.GetHospitalSettings()
             If FtpImagePath = "" Then
                 FtpImagePath = obj_Dto_Settings.FtpImagePath

@@ -9,42 +9,6 @@ Namespace ASP
 Partial Public Class ns_incidententry_aspx
     Inherits Global.Quality_IncidentEntry
 
-    '''<summary>
-    '''Control RptrPendinglist.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents RptrPendinglist As Global.System.Web.UI.WebControls.Repeater
-
-    '''<summary>
-    '''Control hidIncNo.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents hidIncNo As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''Control btnhidEdit.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents btnhidEdit As Global.System.Web.UI.HtmlControls.HtmlInputButton
-
-    '''<summary>
-    '''Control UpdatePanel1.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents UpdatePanel1 As Global.System.Web.UI.UpdatePanel
-
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control79(__ctrl As Control)
         Dim dataLiteral1 As DataBoundLiteralControl = __BuildControl__control80()

@@ -8,127 +8,13 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Partial Public Class ns_incidententry_aspx
         Inherits Global.Quality_IncidentEntry
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
 
         Private Shared __stringResource As Object
 
         Private Shared __fileDependencies As Object
-
-        '''<summary>
-        '''ScriptManager1 control.
-        '''</summary>
-        Protected WithEvents ScriptManager1 As Global.System.Web.UI.ScriptManager
-
-        '''<summary>
-        '''updateProgress1 control.
-        '''</summary>
-        Protected WithEvents updateProgress1 As Global.System.Web.UI.UpdateProgress
-
-        '''<summary>
-        '''hdnCategoryCode control.
-        '''</summary>
-        Protected WithEvents hdnCategoryCode As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-        '''<summary>
-        '''hdnTypeCode control.
-        '''</summary>
-        Protected WithEvents hdnTypeCode As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-        '''<summary>
-        '''txtIncdNo control.
-        '''</summary>
-        Protected WithEvents txtIncdNo As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        '''<summary>
-        '''hdnIncdSlno control.
-        '''</summary>
-        Protected WithEvents hdnIncdSlno As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-        '''<summary>
-        '''txtIncdDate control.
-        '''</summary>
-        Protected WithEvents txtIncdDate As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        '''<summary>
-        '''txtIncdLocation control.
-        '''</summary>
-        Protected WithEvents txtIncdLocation As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        '''<summary>
-        '''hdntxtIncdLocation control.
-        '''</summary>
-        Protected WithEvents hdntxtIncdLocation As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-        '''<summary>
-        '''chkIncdPatient control.
-        '''</summary>
-        Protected WithEvents chkIncdPatient As Global.System.Web.UI.HtmlControls.HtmlInputCheckBox
-
-        '''<summary>
-        '''txtPatNo control.
-        '''</summary>
-        Protected WithEvents txtPatNo As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        '''<summary>
-        '''txtPtname control.
-        '''</summary>
-        Protected WithEvents txtPtname As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        '''<summary>
-        '''chkIncdEmp control.
-        '''</summary>
-        Protected WithEvents chkIncdEmp As Global.System.Web.UI.HtmlControls.HtmlInputCheckBox
-
-        '''<summary>
-        '''txtIncEmployeCode control.
-        '''</summary>
-        Protected WithEvents txtIncEmployeCode As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-        '''<summary>
-        '''txtIncEmployeid control.
-        '''</summary>
-        Protected WithEvents txtIncEmployeid As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        '''<summary>
-        '''txtIncEmploye control.
-        '''</summary>
-        Protected WithEvents txtIncEmploye As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        '''<summary>
-        '''txtIncEmployeDsg control.
-        '''</summary>
-        Protected WithEvents txtIncEmployeDsg As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        '''<summary>
-        '''hdnIncEmployeDsg control.
-        '''</summary>
-        Protected WithEvents hdnIncEmployeDsg As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-        '''<summary>
-        '''chkIncdOther control.
-        '''</summary>
-        Protected WithEvents chkIncdOther As Global.System.Web.UI.HtmlControls.HtmlInputCheckBox
-
-        '''<summary>
-        '''txtPersonDetl control.
-        '''</summary>
-        Protected WithEvents txtPersonDetl As Global.System.Web.UI.HtmlControls.HtmlTextArea
-
-        '''<summary>
-        '''txtIncidentCategory control.
-        '''</summary>
-        Protected WithEvents txtIncidentCategory As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        '''<summary>
-        '''txtIncidentType control.
-        '''</summary>
-        Protected WithEvents txtIncidentType As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-        '''<summary>
-        '''btnIncidentType control.
-        '''</summary>
-        Protected WithEvents btnIncidentType As Global.System.Web.UI.HtmlControls.HtmlInputButton
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Public Sub New()
