@@ -1,0 +1,139 @@
+Imports System.Globalization
+Imports System.IO
+Imports System.Net
+Imports System.Text
+Imports System.Web.Script.Serialization
+Imports HtmlAgilityPack
+
+''' <summary>
+''' Drives the running page over HTTP as a browser does: one session (cookies), GET, postbacks with
+''' the form's fields, and page methods as JSON.
+''' </summary>
+Public Class PageClient
+    Public Shared ReadOnly BaseUrl As String = If(Environment.GetEnvironmentVariable("PAGE_URL"), "http://127.0.0.1:8080")
+    Public Const PagePath As String = "/NS/IncidentEntry.aspx"
+    Public Const DateFormat As String = "dd/MM/yyyy hh:mm:ss tt"
+
+    Private ReadOnly Cookies As New CookieContainer
+    Private PostUrl As String
+    Public Property Html As String
+    Public Property StatusCode As HttpStatusCode
+    Public Property Location As String
+    Public Property Document As New HtmlDocument
+
+    ''' <summary>A client signed in as UserCode, on the page opened with Query.</summary>
+    Public Shared Function SignedIn(Optional ByVal UserCode As String = "NURSE1", Optional ByVal Query As String = "") As PageClient
+        Dim client As New PageClient
+        client.Send("POST", "/SignIn.aspx", "UserCode=" & Uri.EscapeDataString(UserCode), "application/x-www-form-urlencoded")
+        client.Open(Query)
+        Return client
+    End Function
+
+    Public Sub Open(Optional ByVal Query As String = "")
+        Send("GET", PagePath & Query, Nothing, Nothing)
+        PostUrl = PagePath & Query
+    End Sub
+
+    Public Sub Send(ByVal Method As String, ByVal Path As String, ByVal Body As String, ByVal ContentType As String, Optional ByVal FollowRedirects As Boolean = True)
+        Dim request As HttpWebRequest = DirectCast(WebRequest.Create(BaseUrl & Path), HttpWebRequest)
+        request.Method = Method
+        request.CookieContainer = Cookies
+        request.AllowAutoRedirect = FollowRedirects
+        If Body IsNot Nothing Then
+            Dim bytes As Byte() = Encoding.UTF8.GetBytes(Body)
+            request.ContentType = ContentType
+            Using stream As Stream = request.GetRequestStream()
+                stream.Write(bytes, 0, bytes.Length)
+            End Using
+        End If
+        Dim response As HttpWebResponse
+        Try
+            response = DirectCast(request.GetResponse(), HttpWebResponse)
+        Catch ex As WebException When ex.Response IsNot Nothing
+            response = DirectCast(ex.Response, HttpWebResponse)
+        End Try
+        Using response
+            StatusCode = response.StatusCode
+            Location = response.Headers("Location")
+            Using reader As New StreamReader(response.GetResponseStream())
+                Html = reader.ReadToEnd()
+            End Using
+        End Using
+        Document = New HtmlDocument
+        Document.LoadHtml(Html)
+    End Sub
+
+    ''' <summary>The value an input, text area or select of the form holds now (Nothing when absent).</summary>
+    Public Function Field(ByVal Name As String) As String
+        Dim fields As Dictionary(Of String, String) = FormFields()
+        Return If(fields.ContainsKey(Name), fields(Name), Nothing)
+    End Function
+
+    Public Function Element(ByVal Id As String) As HtmlNode
+        Return Document.GetElementbyId(Id)
+    End Function
+
+    ''' <summary>What the browser posts for the form as it stands: names and values.</summary>
+    Public Function FormFields() As Dictionary(Of String, String)
+        Dim fields As New Dictionary(Of String, String)
+        For Each node As HtmlNode In If(Document.DocumentNode.SelectNodes("//input|//textarea|//select"), Enumerable.Empty(Of HtmlNode)())
+            Dim name As String = node.GetAttributeValue("name", "")
+            If name = "" OrElse node.Attributes("disabled") IsNot Nothing Then Continue For
+            Dim type As String = node.GetAttributeValue("type", "text").ToLowerInvariant()
+            Select Case True
+                Case node.Name = "textarea"
+                    fields(name) = WebUtility.HtmlDecode(node.InnerHtml)
+                Case node.Name = "select"
+                    Dim selected As HtmlNode = If(node.SelectSingleNode(".//option[@selected]"), node.SelectSingleNode(".//option"))
+                    If selected IsNot Nothing Then fields(name) = WebUtility.HtmlDecode(selected.GetAttributeValue("value", selected.InnerText))
+                Case type = "checkbox" OrElse type = "radio"
+                    If node.Attributes("checked") IsNot Nothing Then fields(name) = WebUtility.HtmlDecode(node.GetAttributeValue("value", "on"))
+                Case type = "submit" OrElse type = "button" OrElse type = "image" OrElse type = "file"
+                Case Else
+                    fields(name) = WebUtility.HtmlDecode(node.GetAttributeValue("value", ""))
+            End Select
+        Next
+        Return fields
+    End Function
+
+    ''' <summary>
+    ''' Posts the form back as a click on the server button Target, with Changes (Nothing unchecks
+    ''' or removes a field). An image button posts its name.x and name.y instead of an event target.
+    ''' </summary>
+    Public Sub Postback(ByVal Target As String, Optional ByVal Changes As Dictionary(Of String, String) = Nothing, Optional ByVal Argument As String = "")
+        Dim fields As Dictionary(Of String, String) = FormFields()
+        If Changes IsNot Nothing Then
+            For Each change In Changes
+                If change.Value Is Nothing Then fields.Remove(change.Key) Else fields(change.Key) = change.Value
+            Next
+        End If
+        Dim button As HtmlNode = Document.DocumentNode.SelectSingleNode("//input[@name='" & Target & "']")
+        If button IsNot Nothing AndAlso button.GetAttributeValue("type", "") = "image" Then
+            fields(Target & ".x") = "1"
+            fields(Target & ".y") = "1"
+        ElseIf button IsNot Nothing AndAlso button.GetAttributeValue("type", "") = "submit" Then
+            fields(Target) = button.GetAttributeValue("value", "")
+        Else
+            fields("__EVENTTARGET") = Target
+            fields("__EVENTARGUMENT") = Argument
+        End If
+        Dim body As String = String.Join("&", fields.Select(Function(f) Uri.EscapeDataString(f.Key) & "=" & Uri.EscapeDataString(f.Value)))
+        Send("POST", PostUrl, body, "application/x-www-form-urlencoded")
+    End Sub
+
+    ''' <summary>Calls the page method Name with Args as JSON and gives back its "d".</summary>
+    Public Function PageMethod(ByVal Name As String, ByVal Args As Object) As Object
+        Dim json As New JavaScriptSerializer
+        Send("POST", PagePath & "/" & Name, json.Serialize(Args), "application/json; charset=utf-8")
+        Return DirectCast(json.DeserializeObject(Html), Dictionary(Of String, Object))("d")
+    End Function
+
+    ''' <summary>True when the response shows the user Message through ShowError.</summary>
+    Public Function Shows(ByVal Message As String) As Boolean
+        Return Html.Contains("ShowError('Info','" & Message & "')") OrElse Html.Contains("ShowError('Warning','" & Message & "')") OrElse Html.Contains("ShowError('Error','" & Message & "')")
+    End Function
+
+    Public Shared Function ParseDate(ByVal Text As String) As Date
+        Return Date.ParseExact(Text, DateFormat, CultureInfo.InvariantCulture)
+    End Function
+End Class
