@@ -73,6 +73,21 @@ Public Class PageClient
         Return Document.GetElementbyId(Id)
     End Function
 
+    ''' <summary>True when the input Name is rendered disabled.</summary>
+    Public Function Disabled(ByVal Name As String) As Boolean
+        Return Document.DocumentNode.SelectSingleNode("//input[@name='" & Name & "']").Attributes("disabled") IsNot Nothing
+    End Function
+
+    ''' <summary>The posted name of the control Id inside the repeater Repeater (in its footer, the last).</summary>
+    Public Function NameIn(ByVal Repeater As String, ByVal Id As String) As String
+        Return Document.DocumentNode.SelectNodes("//input[@name]").Select(Function(n) n.GetAttributeValue("name", "")).Last(Function(n) n.StartsWith(Repeater & "$") AndAlso n.EndsWith("$" & Id))
+    End Function
+
+    ''' <summary>The values of the field Id in each shown row of the repeater Repeater.</summary>
+    Public Function Rows(ByVal Repeater As String, ByVal Id As String) As List(Of String)
+        Return FormFields().Where(Function(f) f.Key.StartsWith(Repeater & "$") AndAlso f.Key.EndsWith("$" & Id)).Select(Function(f) f.Value).ToList()
+    End Function
+
     ''' <summary>What the browser posts for the form as it stands: names and values.</summary>
     Public Function FormFields() As Dictionary(Of String, String)
         Dim fields As New Dictionary(Of String, String)
@@ -108,6 +123,7 @@ Public Class PageClient
             Next
         End If
         Dim button As HtmlNode = Document.DocumentNode.SelectSingleNode("//input[@name='" & Target & "']")
+        If button IsNot Nothing AndAlso button.Attributes("disabled") IsNot Nothing Then Throw New InvalidOperationException(Target & " is disabled")
         If button IsNot Nothing AndAlso button.GetAttributeValue("type", "") = "image" Then
             fields(Target & ".x") = "1"
             fields(Target & ".y") = "1"
