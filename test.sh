@@ -7,5 +7,5 @@ root=$(cd "$(dirname "$0")" && pwd)
 trap '"$root/stop.sh"' EXIT
 dotnet build "$root/tests/IncidentReport.Tests.vbproj" -nologo -v q
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
-mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
+timeout 900 mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
     "$root/tests/bin/IncidentReport.Tests.dll" -parallel none -noshadow

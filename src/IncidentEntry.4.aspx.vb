@@ -322,7 +322,7 @@ Partial Class Quality_IncidentEntry
                 Dim listResponse As FtpWebResponse = DirectCast(listRequest.GetResponse(), FtpWebResponse)
                 Dim fileList As New List(Of String)()
                 Using reader As New StreamReader(listResponse.GetResponseStream())
-                    fileList = reader.ReadToEnd().Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries).ToList()
+                    fileList = reader.ReadToEnd().Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries).ToList()
                 End Using
                 listResponse.Close()
                 Dim filedetailslist As String()

@@ -30,11 +30,19 @@ Public Class PageClient
     End Function
 
     Public Sub Open(Optional ByVal Query As String = "")
-        Send("GET", PagePath & Query, Nothing, Nothing)
+        Load(Send("GET", PagePath & Query, Nothing, Nothing))
         PostUrl = PagePath & Query
     End Sub
 
-    Public Sub Send(ByVal Method As String, ByVal Path As String, ByVal Body As String, ByVal ContentType As String, Optional ByVal FollowRedirects As Boolean = True)
+    ''' <summary>Takes Body as the page the client now shows.</summary>
+    Private Sub Load(ByVal Body As String)
+        Html = Body
+        Document = New HtmlDocument
+        Document.LoadHtml(Html)
+    End Sub
+
+    ''' <summary>Sends one request in the client's session and gives back the response body.</summary>
+    Public Function Send(ByVal Method As String, ByVal Path As String, ByVal Body As String, ByVal ContentType As String, Optional ByVal FollowRedirects As Boolean = True)
         Dim request As HttpWebRequest = DirectCast(WebRequest.Create(BaseUrl & Path), HttpWebRequest)
         request.Method = Method
         request.CookieContainer = Cookies
@@ -56,12 +64,10 @@ Public Class PageClient
             StatusCode = response.StatusCode
             Location = response.Headers("Location")
             Using reader As New StreamReader(response.GetResponseStream())
-                Html = reader.ReadToEnd()
+                Return reader.ReadToEnd()
             End Using
         End Using
-        Document = New HtmlDocument
-        Document.LoadHtml(Html)
-    End Sub
+    End Function
 
     ''' <summary>The value an input, text area or select of the form holds now (Nothing when absent).</summary>
     Public Function Field(ByVal Name As String) As String
@@ -134,19 +140,19 @@ Public Class PageClient
             fields("__EVENTARGUMENT") = Argument
         End If
         Dim body As String = String.Join("&", fields.Select(Function(f) Uri.EscapeDataString(f.Key) & "=" & Uri.EscapeDataString(f.Value)))
-        Send("POST", PostUrl, body, "application/x-www-form-urlencoded")
+        Load(Send("POST", PostUrl, body, "application/x-www-form-urlencoded"))
     End Sub
 
     ''' <summary>Calls the page method Name with Args as JSON and gives back its "d".</summary>
     Public Function PageMethod(ByVal Name As String, ByVal Args As Object) As Object
         Dim json As New JavaScriptSerializer
-        Send("POST", PagePath & "/" & Name, json.Serialize(Args), "application/json; charset=utf-8")
-        Return DirectCast(json.DeserializeObject(Html), Dictionary(Of String, Object))("d")
+        Dim answer As String = Send("POST", PagePath & "/" & Name, json.Serialize(Args), "application/json; charset=utf-8")
+        Return DirectCast(json.DeserializeObject(answer), Dictionary(Of String, Object))("d")
     End Function
 
-    ''' <summary>True when the response shows the user Message through ShowError.</summary>
-    Public Function Shows(ByVal Message As String) As Boolean
-        Return Html.Contains("ShowError('Info','" & Message & "')") OrElse Html.Contains("ShowError('Warning','" & Message & "')") OrElse Html.Contains("ShowError('Error','" & Message & "')")
+    ''' <summary>The messages the response shows the user through ShowError(kind, text).</summary>
+    Public Function Messages() As List(Of String)
+        Return Text.RegularExpressions.Regex.Matches(Html, "ShowError\('\w+','([^']*)'\)").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) m.Groups(1).Value).ToList()
     End Function
 
     Public Shared Function ParseDate(ByVal Text As String) As Date

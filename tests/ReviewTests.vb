@@ -17,7 +17,7 @@ Public Class ReviewTests
         Dim client As PageClient = IncidentEntryTests.SavedReport()
         client.Postback("btnHodApproval", Changes("txtHod", "Rahul Menon", "txtHodid", "EMP002", "txtHodCode", "HOD1", "txtHodDsg", "Head of Department",
                                                   "txtHodImCor", "Patient moved to a low bed", "txtHodDate", Later(client, 1)))
-        Assert.True(client.Shows("Data Updated"), "approved")
+        Assert.Contains("Data Updated", client.Messages())
         Return client
     End Function
 
@@ -35,30 +35,30 @@ Public Class ReviewTests
     Public Sub HodApprovalFollowsTheEntryAndPrecedesTheAnalysis()
         Dim fresh As PageClient = PageClient.SignedIn()
         fresh.Postback("btnHodApproval", Changes("txtHod", "Rahul Menon", "txtHodid", "EMP002"))
-        Assert.True(fresh.Shows("HOD approval not possible before incident entry"))
+        Assert.Contains("HOD approval not possible before incident entry", fresh.Messages())
         Dim client As PageClient = IncidentEntryTests.SavedReport()
         client.Postback("btnHodApproval", Changes("txtHod", "Rahul Menon", "txtHodid", "EMP002", "txtHodDate", Later(client, -1)))
-        Assert.True(client.Shows("HOD approval time should be greater than incident time."))
+        Assert.Contains("HOD approval time should be greater than incident time.", client.Messages())
         client.Postback("btnHodApproval", Changes("txtHod", "Rahul Menon", "txtHodid", "EMP002", "txtHodDate", Later(client, 1)))
-        Assert.True(client.Shows("Data Updated"))
+        Assert.Contains("Data Updated", client.Messages())
         Assert.Equal("H", client.Field("hdnStatus"))
         Dim slno As String = client.Field("hdnIncdSlno")
         Dim editor As PageClient = PageClient.SignedIn("NURSE1", "?CallFrom=NEWLIST&INCIDENTNO=" & slno & "&status=H")
         editor.Postback("btnIncidentRpt")
-        Assert.True(editor.Shows("Unable to edit incident entries after HOD approval"))
+        Assert.Contains("Unable to edit incident entries after HOD approval", editor.Messages())
         client.Postback("btnRouteSave", Changes("txtReceivedBy", "Meera Nair", "txtReceivedByid", "EMP003"))
-        Assert.True(client.Shows("Data Updated"))
+        Assert.Contains("Data Updated", client.Messages())
         client.Postback("btnHodApproval", Changes("txtHod", "Rahul Menon", "txtHodid", "EMP002"))
-        Assert.True(client.Shows("HOD approval not possible after analysis"))
+        Assert.Contains("HOD approval not possible after analysis", client.Messages())
     End Sub
 
     <Fact>
     Public Sub ActionsAreCheckedAddedEditedAndDeleted()
         Dim client As PageClient = PageClient.SignedIn()
         AddAction(client, "", Later(client, 24))
-        Assert.True(client.Shows("Enter actions recommended"))
+        Assert.Contains("Enter actions recommended", client.Messages())
         AddAction(client, "Low beds", Later(client, -24))
-        Assert.True(client.Shows("Due date should be greater than incident date"))
+        Assert.Contains("Due date should be greater than incident date", client.Messages())
         AddAction(client, "Low beds", Later(client, 24))
         AddAction(client, "Bed rails", Later(client, 48))
         Assert.Equal({"Low beds", "Bed rails"}, client.Rows("rptAction", "hidActionRecm"))
@@ -74,7 +74,7 @@ Public Class ReviewTests
     Public Sub TeamMembersAreCheckedAddedEditedAndDeleted()
         Dim client As PageClient = PageClient.SignedIn()
         AddMember(client, "Meera Nair", "", "")
-        Assert.True(client.Shows("Select team member "))
+        Assert.Contains("Select team member ", client.Messages())
         AddMember(client, "Meera Nair", "EMP003", "Quality Manager")
         AddMember(client, "Joseph Kurian", "EMP004", "Consultant")
         Assert.Equal({"EMP003", "EMP004"}, client.Rows("rptRca", "hidRcaMemberCode"))
@@ -89,24 +89,27 @@ Public Class ReviewTests
     Public Sub RootCauseAnalysisIsCheckedSavedAndReopened()
         Dim saved As PageClient = IncidentEntryTests.SavedReport()
         saved.Postback("btnRouteSave", Changes("txtReceivedBy", "Meera Nair", "txtReceivedByid", "EMP003"))
-        Assert.True(saved.Shows("Root cause analysis not possible before HOD approval"))
+        Assert.Contains("Root cause analysis not possible before HOD approval", saved.Messages())
         Dim client As PageClient = ApprovedReport()
         client.Postback("btnRouteSave")
-        Assert.True(client.Shows("Select received employee"))
+        Assert.Contains("Select received employee", client.Messages())
         Dim early As String = Later(client, -1)
         For Each check In {({"txtQAdateTime", "QA received time should be greater than incident time"}),
                            ({"txtRCAdate", "RCA time should be greater than incident time"}),
                            ({"txtEventDate", "Event date time should be greater than incident time"}),
                            ({"txtVerifyDate", "Verified date & time should be greater than incident time"})}
-            client.Postback("btnRouteSave", Changes("txtReceivedBy", "Meera Nair", "txtReceivedByid", "EMP003", check(0), early))
-            Assert.True(client.Shows(check(1)), check(1))
+            Dim dates As Dictionary(Of String, String) = Changes("txtReceivedBy", "Meera Nair", "txtReceivedByid", "EMP003", "txtQAdateTime", Later(client, 1),
+                                                                 "txtRCAdate", Later(client, 1), "txtEventDate", Later(client, 1), "txtVerifyDate", Later(client, 1))
+            dates(check(0)) = early
+            client.Postback("btnRouteSave", dates)
+            Assert.Contains(check(1), client.Messages())
         Next
         AddAction(client, "Low beds", Later(client, 24))
         AddMember(client, "Joseph Kurian", "EMP004", "Consultant")
         client.Postback("btnRouteSave", Changes("txtReceivedBy", "Meera Nair", "txtReceivedByid", "EMP003", "txtReceivedByDsg", "Quality Manager",
-                                                "chkNearmiss", "on", "txtReference", "REF-7", "txtEventSequence", "Patient got up alone",
+                                                "txtVerifyDate", Later(client, 1), "chkNearmiss", "on", "txtReference", "REF-7", "txtEventSequence", "Patient got up alone",
                                                 "txtCauseEffectDiagram", "&lt;p&gt;Bed too high&lt;/p&gt;"))
-        Assert.True(client.Shows("Data Updated"))
+        Assert.Contains("Data Updated", client.Messages())
         Assert.Equal("C", client.Field("hdnStatus"))
         Dim slno As String = client.Field("hdnIncdSlno")
         client.Postback("btnhidEdit", Changes("hidIncNo", slno))
@@ -136,12 +139,12 @@ Public Class ReviewTests
         Dim row = other.Document.DocumentNode.SelectSingleNode("//input[@value='" & otherSlno & "' and contains(@name,'hidIncidentSlnoNo')]/ancestor::tr[1]")
         Assert.Contains(number, row.InnerText)
         Assert.Contains("Patient", row.InnerText)
-        Assert.Contains("PatientFall", row.InnerText)
+        Assert.Contains("Patient fall", row.InnerText)
         Dim today As String = Date.Now.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
         other.Postback("btnSearchShow", Changes("txtFrmdate", today, "txttoDate", today, "txtIncNo", number))
         Assert.Equal({otherSlno}, other.Rows("RptrPendinglist", "hidIncidentSlnoNo"))
         other.Postback("btnSearchShow", Changes("txtFrmdate", "01/01/2000", "txttoDate", "02/01/2000", "txtIncNo", ""))
-        Assert.True(other.Shows("No data found!."))
+        Assert.Contains("No data found!.", other.Messages())
         other.Postback("btnhidEdit", Changes("hidIncNo", slno))
         Assert.Equal(slno, other.Field("hdnIncdSlno"))
         Assert.Equal({"T01"}, other.Rows("RptIncidentType", "hdnTypeCode"))
@@ -166,7 +169,7 @@ Public Class ReviewTests
         Dim editor As PageClient = PageClient.SignedIn("HOD1", "?CallFrom=NEWLIST&INCIDENTNO=" & otherSlno & "&status=E")
         Assert.Equal("Rahul Menon", editor.Field("txtReportedBy"))
         editor.Postback("btnIncidentRpt", Changes("txtIncdDesc", "Seen again"))
-        Assert.True(editor.Shows("Data Updated"))
+        Assert.Contains("Data Updated", editor.Messages())
         other.Postback("btnhidEdit", Changes("hidIncNo", otherSlno))
         Assert.Equal("Anita Thomas", other.Field("txtReportedBy"))
         Assert.Equal("Seen again", other.Field("txtIncdDesc"))
