@@ -41,7 +41,7 @@ Namespace CKEditor.NET
                 "function put(s){h.value=s.replace(/&/g,'&amp;').replace(/</g,'&lt;').replace(/>/g,'&gt;');}" &
                 "t.oninput=function(){put(t.value);};" &
                 If(withEditor, "if(window.CKEDITOR){if(CKEDITOR.instances[id])CKEDITOR.instances[id].destroy(true);" &
-                               "var ed=CKEDITOR.replace(id);ed.on('change',function(){put(ed.getData());});}", "") & "})();", True)
+                               "var ed=CKEDITOR.replace(id,{versionCheck:false});ed.on('change',function(){put(ed.getData());});}", "") & "})();", True)
         End Sub
 
         Protected Overrides Sub Render(writer As HtmlTextWriter)
