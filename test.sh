@@ -8,4 +8,4 @@ trap '"$root/stop.sh"' EXIT
 dotnet build "$root/tests/IncidentReport.Tests.vbproj" -nologo -v q
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 timeout 900 mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
-    "$root/tests/bin/IncidentReport.Tests.dll" -parallel none -noshadow
+    "$root/tests/bin/IncidentReport.Tests.dll" -parallel none -noshadow -appdomains denied
