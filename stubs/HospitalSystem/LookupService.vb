@@ -2,18 +2,17 @@
 ' employees or the locations whose name or code contains what the user typed, to pick one from a
 ' list. This handler answers GET Lookup.ashx?list=employees|locations&term=TEXT with a JSON array,
 ' at most 20 entries, from the database: employees as {alias, code, name, designation,
-' designationCode}, locations as {code, name}. It answers only a signed-in session.
+' designationCode}, locations as {code, name}.
 Imports System.Collections.Generic
 Imports System.Configuration
 Imports System.Web
 Imports System.Web.Script.Serialization
-Imports System.Web.SessionState
 Imports Npgsql
 
 Namespace HospitalSystem
 
     Public Class LookupService
-        Implements IHttpHandler, IReadOnlySessionState
+        Implements IHttpHandler
 
         Public ReadOnly Property IsReusable As Boolean Implements IHttpHandler.IsReusable
             Get
@@ -22,10 +21,6 @@ Namespace HospitalSystem
         End Property
 
         Public Sub ProcessRequest(context As HttpContext) Implements IHttpHandler.ProcessRequest
-            If Convert.ToString(context.Session("USERCODE")) = "" Then
-                context.Response.StatusCode = 403
-                Return
-            End If
             Dim term As String = If(context.Request.QueryString("term"), "").Trim()
             Dim rows As New List(Of Dictionary(Of String, String))
             Select Case context.Request.QueryString("list")
