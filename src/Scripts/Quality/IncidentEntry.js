@@ -70,9 +70,9 @@ function DrawDatePicker() {
     $('#txtFrmdate, #txttoDate').datetimepicker({ format: DateFormat, timepicker: false });
 }
 
-// The codes of the chosen incident types: those of the saved report and the rows added.
+// The codes of the chosen incident types: those of the rows of the list.
 function SelectedTypes() {
-    var codes = $('#hdnIncidents').val() ? $('#hdnIncidents').val().split(',') : [];
+    var codes = [];
     $('#tblChargeList input[name$="$hdnTypeCode"]').each(function () {
         if ($.inArray(this.value, codes) < 0) codes.push(this.value);
     });
