@@ -72,11 +72,7 @@ function DrawDatePicker() {
 
 // The codes of the chosen incident types: those of the rows of the list.
 function SelectedTypes() {
-    var codes = [];
-    $('#tblChargeList input[name$="$hdnTypeCode"]').each(function () {
-        if ($.inArray(this.value, codes) < 0) codes.push(this.value);
-    });
-    return codes.join(',');
+    return $('#tblChargeList input[name$="$hdnTypeCode"]').map(function () { return this.value; }).get().join(',');
 }
 
 // Fills the incident categories (once for each new page content) and opens the category that
