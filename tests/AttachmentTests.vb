@@ -25,8 +25,12 @@ Public Class AttachmentTests
         Assert.Matches("^" & slno & "_\d{14}\.png$", names(0))
         Dim path As String = client.Rows("rptAttachmants", "hidPath")(0)
         Assert.Equal("/Images/Quality/" & slno & "/" & names(0), path)
-        Using web As New Net.WebClient
-            Assert.Equal(Image, web.DownloadData(PageClient.BaseUrl & path))
+        Dim request As Net.HttpWebRequest = DirectCast(Net.WebRequest.Create(PageClient.BaseUrl & path), Net.HttpWebRequest)
+        request.Timeout = Threading.Timeout.Infinite ' no timers for the runner's exit (see PageClient)
+        request.ReadWriteTimeout = Threading.Timeout.Infinite
+        Using response As Net.WebResponse = request.GetResponse(), data As New IO.MemoryStream
+            response.GetResponseStream().CopyTo(data)
+            Assert.Equal(Image, data.ToArray())
         End Using
         Assert.Equal("Success", CStr(client.PageMethod("DeleteImage", New With {.imageName = names(0), .incidentno = slno})))
         client.Postback("btnUpload")

@@ -21,6 +21,14 @@ Public Class PageClient
     Public Property Location As String
     Public Property Document As New HtmlDocument
 
+    ' Mono 6.8 keeps a timer for each idle connection and each request's timeouts. The runner's last
+    ' timer wakes Mono's timer thread to sort them all as the runner exits; an abort that lands in that
+    ' sort crashes the runner with every test passed. So the client makes no timers (test.sh's timeout
+    ' still ends a request that hangs).
+    Shared Sub New()
+        ServicePointManager.MaxServicePointIdleTime = Threading.Timeout.Infinite
+    End Sub
+
     ''' <summary>A client signed in as UserCode, on the page opened with Query.</summary>
     Public Shared Function SignedIn(Optional ByVal UserCode As String = "NURSE1", Optional ByVal Query As String = "") As PageClient
         Dim client As New PageClient
@@ -47,6 +55,8 @@ Public Class PageClient
         request.Method = Method
         request.CookieContainer = Cookies
         request.AllowAutoRedirect = FollowRedirects
+        request.Timeout = Threading.Timeout.Infinite
+        request.ReadWriteTimeout = Threading.Timeout.Infinite
         If Body IsNot Nothing Then
             Dim bytes As Byte() = Encoding.UTF8.GetBytes(Body)
             request.ContentType = ContentType
@@ -139,7 +149,7 @@ Public Class PageClient
             fields("__EVENTTARGET") = Target
             fields("__EVENTARGUMENT") = Argument
         End If
-        Dim body As String = String.Join("&", fields.Select(Function(f) Uri.EscapeDataString(f.Key) & "=" & Uri.EscapeDataString(f.Value)))
+        Dim body As String = String.Join("&", fields.Select(Function(f) WebUtility.UrlEncode(f.Key) & "=" & WebUtility.UrlEncode(f.Value)))
         Load(Send("POST", PostUrl, body, "application/x-www-form-urlencoded"))
     End Sub
 
