@@ -25,10 +25,7 @@ Public Class AttachmentTests
         Assert.Matches("^" & slno & "_\d{14}\.png$", names(0))
         Dim path As String = client.Rows("rptAttachmants", "hidPath")(0)
         Assert.Equal("/Images/Quality/" & slno & "/" & names(0), path)
-        Dim request As Net.HttpWebRequest = DirectCast(Net.WebRequest.Create(PageClient.BaseUrl & path), Net.HttpWebRequest)
-        request.Timeout = Threading.Timeout.Infinite ' no timers for the runner's exit (see PageClient)
-        request.ReadWriteTimeout = Threading.Timeout.Infinite
-        Using response As Net.WebResponse = request.GetResponse(), data As New IO.MemoryStream
+        Using response As Net.WebResponse = PageClient.NewRequest(PageClient.BaseUrl & path).GetResponse(), data As New IO.MemoryStream
             response.GetResponseStream().CopyTo(data)
             Assert.Equal(Image, data.ToArray())
         End Using

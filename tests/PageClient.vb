@@ -23,11 +23,19 @@ Public Class PageClient
 
     ' Mono 6.8 keeps a timer for each idle connection and each request's timeouts. The runner's last
     ' timer wakes Mono's timer thread to sort them all as the runner exits; an abort that lands in that
-    ' sort crashes the runner with every test passed. So the client makes no timers (test.sh's timeout
-    ' still ends a request that hangs).
+    ' sort crashes the runner with every test passed. So the tests' requests make no timers (test.sh's
+    ' timeout still ends a request that hangs).
     Shared Sub New()
         ServicePointManager.MaxServicePointIdleTime = Threading.Timeout.Infinite
     End Sub
+
+    ''' <summary>A request to Url without time limits, so that it leaves no timer (see above).</summary>
+    Public Shared Function NewRequest(ByVal Url As String) As HttpWebRequest
+        Dim request As HttpWebRequest = DirectCast(WebRequest.Create(Url), HttpWebRequest)
+        request.Timeout = Threading.Timeout.Infinite
+        request.ReadWriteTimeout = Threading.Timeout.Infinite
+        Return request
+    End Function
 
     ''' <summary>A client signed in as UserCode, on the page opened with Query.</summary>
     Public Shared Function SignedIn(Optional ByVal UserCode As String = "NURSE1", Optional ByVal Query As String = "") As PageClient
@@ -51,12 +59,10 @@ Public Class PageClient
 
     ''' <summary>Sends one request in the client's session and gives back the response body.</summary>
     Public Function Send(ByVal Method As String, ByVal Path As String, ByVal Body As String, ByVal ContentType As String, Optional ByVal FollowRedirects As Boolean = True)
-        Dim request As HttpWebRequest = DirectCast(WebRequest.Create(BaseUrl & Path), HttpWebRequest)
+        Dim request As HttpWebRequest = NewRequest(BaseUrl & Path)
         request.Method = Method
         request.CookieContainer = Cookies
         request.AllowAutoRedirect = FollowRedirects
-        request.Timeout = Threading.Timeout.Infinite
-        request.ReadWriteTimeout = Threading.Timeout.Infinite
         If Body IsNot Nothing Then
             Dim bytes As Byte() = Encoding.UTF8.GetBytes(Body)
             request.ContentType = ContentType
