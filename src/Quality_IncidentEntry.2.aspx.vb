@@ -84,25 +84,21 @@ Partial Public Class Quality_IncidentEntry
                     End With
                     Dim CtrlAdd As Control = rptAction.Controls(rptAction.Controls.Count - 1).Controls(0)
 
-                    ' A row is replaced only when both the serial number set by EditItem and the
-                    ' action text match. If either differs, a new row with the next number is
-                    ' appended. Single quotes are doubled to escape them in the DataTable.Select
-                    ' filter.
-                    If dtAction.Select("Slno='" & CType(CtrlAdd.FindControl("hidFootItemSlno"), HtmlInputHidden).Value.Replace("'", "''") _
-                                       & "' and ActionRecm='" & CType(CtrlAdd.FindControl("txtFtrActionRecm"), HtmlInputText).Value.Replace("'", "''") & "' ").Count = 0 Then
+                    ' A row is replaced when its serial number is the one set by EditItem. If none
+                    ' matches, a new row with the next number is appended. Single quotes are
+                    ' doubled to escape them in the DataTable.Select filter.
+                    If dtAction.Select("Slno='" & CType(CtrlAdd.FindControl("hidFootItemSlno"), HtmlInputHidden).Value.Replace("'", "''") & "'").Count = 0 Then
                         DrCurrent = dtAction.NewRow
                         Item_Slno = Item_Slno + 1
                         DrCurrent("Slno") = Item_Slno
                     Else
-                        DrCurrent = dtAction.Select("Slno='" & CType(CtrlAdd.FindControl("hidFootItemSlno"), HtmlInputHidden).Value.Replace("'", "''") _
-                                           & "' and ActionRecm='" & CType(CtrlAdd.FindControl("txtFtrActionRecm"), HtmlInputText).Value.Replace("'", "''") & "' ").FirstOrDefault
+                        DrCurrent = dtAction.Select("Slno='" & CType(CtrlAdd.FindControl("hidFootItemSlno"), HtmlInputHidden).Value.Replace("'", "''") & "'").FirstOrDefault
                     End If
 
                     ' The filter runs again before any field is written, so it gives the same
                     ' answer as above. Only a new row is added, because a matched row is already
                     ' in the table.
-                    If dtAction.Select("Slno='" & CType(CtrlAdd.FindControl("hidFootItemSlno"), HtmlInputHidden).Value.Replace("'", "''") _
-                                       & "' and ActionRecm='" & CType(CtrlAdd.FindControl("txtFtrActionRecm"), HtmlInputText).Value.Replace("'", "''") & "' ").Count = 0 Then
+                    If dtAction.Select("Slno='" & CType(CtrlAdd.FindControl("hidFootItemSlno"), HtmlInputHidden).Value.Replace("'", "''") & "'").Count = 0 Then
 
                         dtAction.Rows.Add(DrCurrent)
                     End If

@@ -256,7 +256,7 @@ Partial Class Quality_IncidentEntry
                         End If
                         If IsDBNull(RSPrint.Rows(0).Item("DS_CODE")) = False Then
 
-                            Me.hdnReportedByDsg.Value = RSPrint.Rows(0).Item("DS_CODE")
+                            Me.hdnHodDsg.Value = RSPrint.Rows(0).Item("DS_CODE")
                         End If
                         If IsDBNull(RSPrint.Rows(0).Item("US_CODE")) = False Then
 

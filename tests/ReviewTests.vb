@@ -66,6 +66,9 @@ Public Class ReviewTests
         Assert.Equal("Low beds", client.Field(client.NameIn("rptAction", "txtFtrActionRecm")))
         client.Postback(client.NameIn("rptAction", "imgAdd"), Changes(client.NameIn("rptAction", "txtFtrResponsibility"), "Night nurse"))
         Assert.Equal({"Night nurse", "Ward sister"}, client.Rows("rptAction", "hidResponsibility"))
+        client.Postback("rptAction$ctl02$imgEdit")
+        client.Postback(client.NameIn("rptAction", "imgAdd"), Changes(client.NameIn("rptAction", "txtFtrActionRecm"), "Bed rails on both sides"))
+        Assert.Equal({"Low beds", "Bed rails on both sides"}, client.Rows("rptAction", "hidActionRecm"))
         client.Postback("rptAction$ctl02$imgDelete")
         Assert.Equal({"Low beds"}, client.Rows("rptAction", "hidActionRecm"))
     End Sub
@@ -122,6 +125,16 @@ Public Class ReviewTests
         Assert.Equal({"Low beds"}, client.Rows("rptAction", "hidActionRecm"))
         Assert.Equal({Later(client, 24)}, client.Rows("rptAction", "hidDueDate"))
         Assert.Equal({"EMP004"}, client.Rows("rptRca", "hidRcaMemberCode"))
+        ' An action stored with no status (the column allows it) shows as pending, and the rest still loads.
+        Using connection As New Npgsql.NpgsqlConnection("Host=127.0.0.1;Port=5433;Username=postgres;Database=quality"),
+              command As New Npgsql.NpgsqlCommand("INSERT INTO incident_actions (irc_slno, ipn_order, ipc_actions) VALUES (@slno, 2, 'Dry the floor')", connection)
+            connection.Open()
+            command.Parameters.AddWithValue("slno", CInt(slno))
+            command.ExecuteNonQuery()
+        End Using
+        client.Postback("btnhidEdit", Changes("hidIncNo", slno))
+        Assert.Contains("Pending", client.Document.DocumentNode.SelectSingleNode("//input[@value='Dry the floor']/ancestor::tr[1]").InnerText)
+        Assert.Equal({"EMP004"}, client.Rows("rptRca", "hidRcaMemberCode"))
     End Sub
 
     <Fact>
@@ -161,6 +174,7 @@ Public Class ReviewTests
         Assert.True(pending.Disabled("btnIncidentRpt"))
         Assert.True(pending.Disabled("btnSearch"))
         Assert.False(pending.Disabled("btnHodApproval"))
+        Assert.Equal("D03", pending.Field("hdnHodDsg"))
         client.Postback("btnHodApproval", Changes("txtHod", "Rahul Menon", "txtHodid", "EMP002", "txtHodDate", Later(client, 1)))
         pending = PageClient.SignedIn("QM1", "?CallFrom=PENDLIST&INCIDENTNO=" & slno & "&status=H")
         Assert.True(pending.Disabled("btnHodApproval"))

@@ -187,7 +187,7 @@ Namespace ASP
             ' "Pending". The output is always one of these two fixed words, so it is not
             ' HTML-encoded like the other cells. IIf evaluates both branches, which is harmless
             ' here because both are constants.
-            target.SetDataBoundString(0, Convert.ToString(IIf(container.DataItem("Status") = "Y", "Completed", "Pending"), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(0, Convert.ToString(IIf(Convert.ToString(container.DataItem("Status")) = "Y", "Completed", "Pending"), CultureInfo.CurrentCulture))
         End Sub
 
         <DebuggerNonUserCode()>
