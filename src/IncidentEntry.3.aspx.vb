@@ -282,9 +282,14 @@ Partial Class Quality_IncidentEntry
                     End If
                 End If
                 hdnIncdSlno.Value = IncidentDto.IRC_SLNO
+            Else
+                RunScript("ShowError('Error','Failed to update');", True)
+                RunScript("DrawDatePicker();LoadIncidentType();Setwindow();HideTabs();", True)
             End If
         Catch ex As Exception
             GenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','Failed to update');", True)
+            RunScript("DrawDatePicker();LoadIncidentType();Setwindow();HideTabs();", True)
         End Try
     End Sub
 
@@ -387,6 +392,8 @@ Partial Class Quality_IncidentEntry
 
         Catch ex As Exception
             GenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','Failed to update');", True)
+            RunScript("DrawDatePicker();LoadIncidentType();Setwindow();HideTabs();", True)
         End Try
     End Sub
 

@@ -163,6 +163,8 @@ Partial Class Quality_IncidentEntry
             End With
         Catch ex As Exception
             objGenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod.Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','Failed to update');", True)
+            RunScript("DrawDatePicker();LoadIncidentType();Setwindow();", True)
         End Try
     End Sub
     Protected Sub rptAction_ItemDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.RepeaterItemEventArgs) Handles rptAction.ItemDataBound

@@ -94,6 +94,9 @@ Public Class IncidentEntryTests
         client.Postback("btnIncidentRpt", Changes("txtIncdDesc", "x", "txtRepDate", early.ToString(PageClient.DateFormat, Globalization.CultureInfo.InvariantCulture)))
         Assert.Contains("Reported time should be greater than incident time.", client.Messages())
         Assert.Equal("", client.Field("hdnIncdSlno"))
+        ' The search leaves the page in edit mode with no report open, so there is nothing to update.
+        client.Postback("btnIncidentRpt", Changes("txtRepDate", client.Field("txtIncdDate"), "hdnPageMode", "E"))
+        Assert.Contains("Failed to update", client.Messages())
     End Sub
 
     <Fact>
