@@ -52,7 +52,7 @@ Partial Class Quality_IncidentEntry
             ftpImagePath = ftpImagePath.TrimEnd(CChar("/"))
 
             If GenFn.FtpCreateFolder(_hosSettingsDto.FtpImagePath, ftpUserName, ftppassword, filefolder) Then
-                Dim filename As String = incidentno + "_" + Date.Now.ToString("ddMMyyyyhhmmss")
+                Dim filename As String = incidentno + "_" + Date.Now.ToString("ddMMyyyyHHmmss")
                 If stream IsNot Stream.Null Or Not IsNothing(stream) Then
                     Dim tmppath As String = HttpContext.Current.Server.MapPath(".") + "/../Documents/Temp/"
                     If Not Directory.Exists(tmppath) Then
@@ -111,6 +111,7 @@ Partial Class Quality_IncidentEntry
             ftpStream.Write(f, 0, f.Length)
             ftpStream.Close()
             ftpResponse = ftpRequest.GetResponse()
+            ftpResponse.Close()
             If New FileInfo(filename).Exists Then
                 File.Delete(filename)
             End If
@@ -121,6 +122,7 @@ Partial Class Quality_IncidentEntry
             Dim gvResponse As FtpWebResponse = gvException.Response
             clsGenFn = New GenFunction()
             clsGenFn.AddToLogFile("Method : " + System.Reflection.MethodInfo.GetCurrentMethod.Name + " , Exception: " & gvException.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, gvException, "", "")
+            File.Delete(filename)
             Throw
         End Try
     End Function
@@ -165,11 +167,12 @@ Partial Class Quality_IncidentEntry
         Catch ex As Net.WebException
             gf.AddToLogFile("Method Name : " + System.Reflection.MethodInfo.GetCurrentMethod.Name + " , Exception Name: " & ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl + " Exception Source : " & ex.Source, Nothing, "", "")
             Dim response As FtpWebResponse = ex.Response
-            If response.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
+            If response IsNot Nothing AndAlso response.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
                 UploadStatus = "Success"
                 Return UploadStatus
             End If
-            response.Close()
+            If response IsNot Nothing Then response.Close()
+            Return "Failure"
         Finally
 
         End Try
