@@ -104,7 +104,7 @@ Partial Public Class ns_incidententry_aspx
         ctrl.TemplateControl = Me
         ctrl.ID = "txtIncdDesc"
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 95%; min-height: 90%; margin-left: 1px;" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                        resize: none;")
-        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("maxlengh", "4000")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("maxlength", "4000")
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("class", "Mandatory")
         Return ctrl
     End Function
@@ -446,7 +446,7 @@ Partial Public Class ns_incidententry_aspx
         ctrl.ID = "txtHodImCor"
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 99%; min-height: 80px; margin-left: 1px;")
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("class", "txtentry")
-        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("maxlenth", "4000")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("maxlength", "4000")
         Return ctrl
     End Function
     
