@@ -257,17 +257,17 @@ Partial Class Quality_IncidentEntry
     Public Sub LoadCorrectiveAct()
         Try
 
-            Dim dtFile As New DataTable
-            dtFile.Columns.Add("Slno")
-            dtFile.Columns.Add("ActionRecm")
-            dtFile.Columns.Add("Responsibility")
-            dtFile.Columns.Add("DueDate")
-            dtFile.Columns.Add("Remarks")
-            dtFile.Columns.Add("Status")
-            dtFile.Columns.Add("IsRemoved")
+            Dim dtAction As New DataTable
+            dtAction.Columns.Add("Slno")
+            dtAction.Columns.Add("ActionRecm")
+            dtAction.Columns.Add("Responsibility")
+            dtAction.Columns.Add("DueDate")
+            dtAction.Columns.Add("Remarks")
+            dtAction.Columns.Add("Status")
+            dtAction.Columns.Add("IsRemoved")
             ' Binding a table with no rows renders the action grid empty; every column is an
             ' untyped string.
-            rptAction.DataSource = dtFile
+            rptAction.DataSource = dtAction
             rptAction.DataBind()
 
         Catch ex As Exception
@@ -280,15 +280,15 @@ Partial Class Quality_IncidentEntry
     Public Sub LoadRCAMembers()
         Try
 
-            Dim dtFile As New DataTable
-            dtFile.Columns.Add("Slno")
-            dtFile.Columns.Add("RcaMembers")
-            dtFile.Columns.Add("hidRcaMemberCode")
-            dtFile.Columns.Add("Designation")
-            dtFile.Columns.Add("IsRemoved")
+            Dim dtRca As New DataTable
+            dtRca.Columns.Add("Slno")
+            dtRca.Columns.Add("RcaMembers")
+            dtRca.Columns.Add("hidRcaMemberCode")
+            dtRca.Columns.Add("Designation")
+            dtRca.Columns.Add("IsRemoved")
             ' Binding a table with no rows renders the review-team grid empty; every column is an
             ' untyped string.
-            rptRca.DataSource = dtFile
+            rptRca.DataSource = dtRca
             rptRca.DataBind()
 
         Catch ex As Exception

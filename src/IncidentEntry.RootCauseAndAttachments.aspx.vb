@@ -11,7 +11,7 @@ Imports Cylaza.Sysatro.CAS.Domain
 Partial Class Quality_IncidentEntry
     Inherits System.Web.UI.Page
 
-#Region "Route Cause"
+#Region "Root Cause"
     Protected Sub btnRouteSave_ServerClick(sender As Object, e As EventArgs) Handles btnRouteSave.ServerClick
         Dim obj_IncidentReportBLL As New IncidentReportBLL
         Dim obj_IncidentReportDto As New IncidentReportDto
@@ -153,7 +153,7 @@ Partial Class Quality_IncidentEntry
                         Next
                     End If
                 End With
-                If obj_IncidentReportBLL.SaveRouteCauseAnalysis(obj_IncidentReportDto) = True Then
+                If obj_IncidentReportBLL.SaveRootCauseAnalysis(obj_IncidentReportDto) = True Then
                     RunScript("ShowError('Info','Data Updated');", True)
                     hdnStatus.Value = "C"
                 Else

@@ -244,7 +244,7 @@ Partial Public Class Quality_IncidentEntry
 
 
         Try
-            strPtSeqNo = IncidentReport.GetInicdNo()
+            strPtSeqNo = IncidentReport.GetIncidNo()
             strResult = strPtSeqNo
         Catch ex As Exception
             Dim gFunc As New GenFunction

@@ -25,7 +25,7 @@ Partial Class Quality_IncidentEntry
         Dim INCIDENTNO, status, FoundINC As String
         Dim GenFun As New GenFunction
         Dim oIncidentRptBLL As New IncidentReportBLL
-        Dim RSPrint As DataTable
+        Dim RSUser As DataTable
         INCIDENTNO = ""
         status = ""
         FoundINC = ""
@@ -154,27 +154,27 @@ Partial Class Quality_IncidentEntry
                 ' When opened from NEWLIST, every reported-by field comes from the logged-in user
                 ' rather than from the stored reporter.
                 If Request("CallFrom") = "NEWLIST" Then
-                    RSPrint = oIncidentRptBLL.GetUserDetails("", Session("USERCODE"))
-                    If RSPrint IsNot Nothing AndAlso RSPrint.Rows.Count > 0 Then
-                        If IsDBNull(RSPrint.Rows(0).Item("EMC_ALIAS")) = False Then
+                    RSUser = oIncidentRptBLL.GetUserDetails("", Session("USERCODE"))
+                    If RSUser IsNot Nothing AndAlso RSUser.Rows.Count > 0 Then
+                        If IsDBNull(RSUser.Rows(0).Item("EMC_ALIAS")) = False Then
 
-                            Me.txtReportedByid.Value = RSPrint.Rows(0).Item("EMC_ALIAS")
+                            Me.txtReportedByid.Value = RSUser.Rows(0).Item("EMC_ALIAS")
                         End If
-                        If IsDBNull(RSPrint.Rows(0).Item("EMC_NAME")) = False Then
+                        If IsDBNull(RSUser.Rows(0).Item("EMC_NAME")) = False Then
 
-                            Me.txtReportedBy.Value = RSPrint.Rows(0).Item("EMC_NAME")
+                            Me.txtReportedBy.Value = RSUser.Rows(0).Item("EMC_NAME")
                         End If
-                        If IsDBNull(RSPrint.Rows(0).Item("DSC_DESC")) = False Then
+                        If IsDBNull(RSUser.Rows(0).Item("DSC_DESC")) = False Then
 
-                            Me.txtReportedByDsg.Value = RSPrint.Rows(0).Item("DSC_DESC")
+                            Me.txtReportedByDsg.Value = RSUser.Rows(0).Item("DSC_DESC")
                         End If
-                        If IsDBNull(RSPrint.Rows(0).Item("DS_CODE")) = False Then
+                        If IsDBNull(RSUser.Rows(0).Item("DS_CODE")) = False Then
 
-                            Me.hdnReportedByDsg.Value = RSPrint.Rows(0).Item("DS_CODE")
+                            Me.hdnReportedByDsg.Value = RSUser.Rows(0).Item("DS_CODE")
                         End If
-                        If IsDBNull(RSPrint.Rows(0).Item("US_CODE")) = False Then
+                        If IsDBNull(RSUser.Rows(0).Item("US_CODE")) = False Then
 
-                            Me.txtReportedByCode.Value = RSPrint.Rows(0).Item("US_CODE")
+                            Me.txtReportedByCode.Value = RSUser.Rows(0).Item("US_CODE")
                         End If
                     End If
                 Else
@@ -188,10 +188,10 @@ Partial Class Quality_IncidentEntry
                         ' alias of the session user (USERCODE), not the stored reporter's alias.
                         Me.txtReportedByCode.Value = datarow("IRC_REPORTEMCODE")
 
-                        RSPrint = oIncidentRptBLL.GetUserDetails("", Session("USERCODE"))
-                        If RSPrint IsNot Nothing AndAlso RSPrint.Rows.Count > 0 Then
-                            If IsDBNull(RSPrint.Rows(0).Item("emc_alias")) = False Then
-                                Me.txtReportedByid.Value = RSPrint.Rows(0).Item("emc_alias")
+                        RSUser = oIncidentRptBLL.GetUserDetails("", Session("USERCODE"))
+                        If RSUser IsNot Nothing AndAlso RSUser.Rows.Count > 0 Then
+                            If IsDBNull(RSUser.Rows(0).Item("emc_alias")) = False Then
+                                Me.txtReportedByid.Value = RSUser.Rows(0).Item("emc_alias")
 
                             End If
                         End If
@@ -234,33 +234,33 @@ Partial Class Quality_IncidentEntry
                         Me.txtHod.Value = datarow("IRC_HODNAME")
                     End If
                     Me.txtHodCode.Value = datarow("IRC_HODEMCODE")
-                    RSPrint = oIncidentRptBLL.GetUserDetails("", Session("USERCODE"))
-                    If RSPrint IsNot Nothing AndAlso RSPrint.Rows.Count > 0 Then
-                        If IsDBNull(RSPrint.Rows(0).Item("emc_alias")) = False Then
-                            Me.txtHodid.Value = RSPrint.Rows(0).Item("emc_alias")
+                    RSUser = oIncidentRptBLL.GetUserDetails("", Session("USERCODE"))
+                    If RSUser IsNot Nothing AndAlso RSUser.Rows.Count > 0 Then
+                        If IsDBNull(RSUser.Rows(0).Item("emc_alias")) = False Then
+                            Me.txtHodid.Value = RSUser.Rows(0).Item("emc_alias")
                         End If
                     End If
                 Else
-                    RSPrint = oIncidentRptBLL.GetUserDetails("", Session("USERCODE"))
-                    If RSPrint IsNot Nothing AndAlso RSPrint.Rows.Count > 0 Then
-                        If IsDBNull(RSPrint.Rows(0).Item("emc_alias")) = False Then
-                            Me.txtHodid.Value = RSPrint.Rows(0).Item("emc_alias")
+                    RSUser = oIncidentRptBLL.GetUserDetails("", Session("USERCODE"))
+                    If RSUser IsNot Nothing AndAlso RSUser.Rows.Count > 0 Then
+                        If IsDBNull(RSUser.Rows(0).Item("emc_alias")) = False Then
+                            Me.txtHodid.Value = RSUser.Rows(0).Item("emc_alias")
                         End If
-                        If IsDBNull(RSPrint.Rows(0).Item("EMC_NAME")) = False Then
+                        If IsDBNull(RSUser.Rows(0).Item("EMC_NAME")) = False Then
 
-                            Me.txtHod.Value = RSPrint.Rows(0).Item("EMC_NAME")
+                            Me.txtHod.Value = RSUser.Rows(0).Item("EMC_NAME")
                         End If
-                        If IsDBNull(RSPrint.Rows(0).Item("DSC_DESC")) = False Then
+                        If IsDBNull(RSUser.Rows(0).Item("DSC_DESC")) = False Then
 
-                            Me.txtHodDsg.Value = RSPrint.Rows(0).Item("DSC_DESC")
+                            Me.txtHodDsg.Value = RSUser.Rows(0).Item("DSC_DESC")
                         End If
-                        If IsDBNull(RSPrint.Rows(0).Item("DS_CODE")) = False Then
+                        If IsDBNull(RSUser.Rows(0).Item("DS_CODE")) = False Then
 
-                            Me.hdnHodDsg.Value = RSPrint.Rows(0).Item("DS_CODE")
+                            Me.hdnHodDsg.Value = RSUser.Rows(0).Item("DS_CODE")
                         End If
-                        If IsDBNull(RSPrint.Rows(0).Item("US_CODE")) = False Then
+                        If IsDBNull(RSUser.Rows(0).Item("US_CODE")) = False Then
 
-                            Me.txtHodCode.Value = RSPrint.Rows(0).Item("US_CODE")
+                            Me.txtHodCode.Value = RSUser.Rows(0).Item("US_CODE")
                         End If
                     End If
 

@@ -80,7 +80,7 @@ Namespace Cylaza.Sysatro.CAS.Domain
         End Function
 
         ''' <summary>The report number the next new report will get; the number is not used up.</summary>
-        Public Function GetInicdNo() As String
+        Public Function GetIncidNo() As String
             Return Convert.ToString(Scalar("SELECT (last_value + CASE WHEN is_called THEN 1 ELSE 0 END)::text FROM incident_no_seq"))
         End Function
 
@@ -127,7 +127,7 @@ Namespace Cylaza.Sysatro.CAS.Domain
         ''' Stores the quality part of the report Dto.IRC_SLNO, sets status C and replaces the report's
         ''' corrective actions and review team with the Dto's lists, in one transaction. True when saved.
         ''' </summary>
-        Public Function SaveRouteCauseAnalysis(ByVal Dto As IncidentReportDto) As Boolean
+        Public Function SaveRootCauseAnalysis(ByVal Dto As IncidentReportDto) As Boolean
             Using connection As NpgsqlConnection = Connect()
                 Using transaction As NpgsqlTransaction = connection.BeginTransaction()
                     Dim slno As Object = Execute(connection,
