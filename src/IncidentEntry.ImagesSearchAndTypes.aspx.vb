@@ -35,7 +35,6 @@ Partial Class Quality_IncidentEntry
             Dim _hosSettingsDto As HospitalSettingsDto
             Dim _hosSettingsBLL As SettingsBLL
             _hosSettingsBLL = New SettingsBLL()
-            _hosSettingsDto = New HospitalSettingsDto
             _hosSettingsDto = _hosSettingsBLL.GetHospitalSettings()
 
             ftpImagePath = _hosSettingsDto.FtpImagePath
@@ -47,9 +46,7 @@ Partial Class Quality_IncidentEntry
                 Return ReturnValue
             End If
             filefolder = ftpFolder + incidentno + "/"
-            ftpImagePath = ftpImagePath.TrimEnd(CChar("/"))
-            ftpFolder = ftpImagePath + filefolder
-            ftpImagePath = ftpImagePath.TrimEnd(CChar("/"))
+            ftpImagePath = ftpImagePath.TrimEnd("/"c)
 
             If GenFn.FtpCreateFolder(_hosSettingsDto.FtpImagePath, ftpUserName, ftppassword, filefolder) Then
                 Dim filename As String = incidentno + "_" + Date.Now.ToString("ddMMyyyyHHmmss")
@@ -117,11 +114,8 @@ Partial Class Quality_IncidentEntry
             End If
             Return True
         Catch ex As Net.WebException
-            Dim clsGenFn As GenFunction
-            Dim gvException As WebException = ex
-            Dim gvResponse As FtpWebResponse = gvException.Response
-            clsGenFn = New GenFunction()
-            clsGenFn.AddToLogFile("Method : " + System.Reflection.MethodInfo.GetCurrentMethod.Name + " , Exception: " & gvException.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, gvException, "", "")
+            Dim clsGenFn As New GenFunction()
+            clsGenFn.AddToLogFile("Method : " + System.Reflection.MethodInfo.GetCurrentMethod.Name + " , Exception: " & ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
             File.Delete(filename)
             Throw
         End Try
@@ -137,12 +131,10 @@ Partial Class Quality_IncidentEntry
         Dim ftppassword As String = ""
         Dim ftpFolder As String = ""
         Dim filefolder As String
-        Dim UploadStatus As String
         Try
             Dim _hosSettingsDto As HospitalSettingsDto
             Dim _hosSettingsBLL As SettingsBLL
             _hosSettingsBLL = New SettingsBLL()
-            _hosSettingsDto = New HospitalSettingsDto
             _hosSettingsDto = _hosSettingsBLL.GetHospitalSettings()
 
             ftpImagePath = _hosSettingsDto.FtpImagePath
@@ -154,7 +146,7 @@ Partial Class Quality_IncidentEntry
             End If
 
             filefolder = ftpFolder + incidentno + "/"
-            ftpImagePath = ftpImagePath.TrimEnd(CChar("/"))
+            ftpImagePath = ftpImagePath.TrimEnd("/"c)
             ftpFolder = ftpImagePath + filefolder + imageName
 
             Dim request As System.Net.FtpWebRequest = WebRequest.Create(ftpFolder)
@@ -168,8 +160,7 @@ Partial Class Quality_IncidentEntry
             gf.AddToLogFile("Method Name : " + System.Reflection.MethodInfo.GetCurrentMethod.Name + " , Exception Name: " & ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl + " Exception Source : " & ex.Source, Nothing, "", "")
             Dim response As FtpWebResponse = ex.Response
             If response IsNot Nothing AndAlso response.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
-                UploadStatus = "Success"
-                Return UploadStatus
+                Return "Success"
             End If
             If response IsNot Nothing Then response.Close()
             Return "Failure"
@@ -492,7 +483,6 @@ Partial Class Quality_IncidentEntry
                 txtRCAdate.Value = CurTime
                 txtVerifyDate.Value = CurTime
 
-                dtUserdetl = New DataTable
                 dtUserdetl = IncidentReportBll.GetUserDetails("", Session("USERCODE"))
                 If Not dtUserdetl Is Nothing Then
                     If dtUserdetl.Rows.Count > 0 Then

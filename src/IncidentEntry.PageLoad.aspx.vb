@@ -25,7 +25,6 @@ Partial Class Quality_IncidentEntry
     Public Shared Function LoadIncident(ByVal paramData As Dictionary(Of String, String)) As String
         Dim oIncidentReportBLL As New IncidentReportBLL()
         Dim ds As New DataTable()
-        Dim dsItems As New DataTable
         Dim Slno As Integer
         Try
             ' A missing IncType or SelLst key throws and lands in the Catch, which returns an

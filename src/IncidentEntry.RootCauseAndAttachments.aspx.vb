@@ -294,7 +294,6 @@ Partial Class Quality_IncidentEntry
         Dim FtpPassword As String = ""
         Dim WebImagePath As String = ""
         Dim objGenFun As New GenFunction
-        Dim strActPath As String = ""
         Dim dtAttach As New DataTable
         dtAttach.Columns.Add("FileName")
         dtAttach.Columns.Add("VirtualPath")
@@ -308,8 +307,7 @@ Partial Class Quality_IncidentEntry
                 FtpPassword = obj_Dto_Settings.FtpPassword
                 WebImagePath = obj_Dto_Settings.WebImagePath
             End If
-            strActPath = "Quality/"
-            Dim strPath As String = strActPath & hdnIncdSlno.Value & "/"
+            Dim strPath As String = "Quality/" & hdnIncdSlno.Value & "/"
             FtpImagePath = FtpImagePath.TrimEnd("/"c)
             WebImagePath = WebImagePath.TrimEnd("/"c)
             Dim virtualPath As String = WebImagePath & "/" & strPath
@@ -332,8 +330,8 @@ Partial Class Quality_IncidentEntry
                     filedetailslist = _file.Split(New [String]() {" "}, StringSplitOptions.RemoveEmptyEntries)
                     Dim dRow As DataRow
                     dRow = dtAttach.NewRow()
-                    dRow("FileName") = filedetailslist(3).ToString()
-                    dRow("VirtualPath") = virtualPath & filedetailslist(3).ToString()
+                    dRow("FileName") = filedetailslist(3)
+                    dRow("VirtualPath") = virtualPath & filedetailslist(3)
                     dtAttach.Rows.Add(dRow)
                 Next
             Catch ex As Exception

@@ -144,7 +144,7 @@ Partial Public Class Quality_IncidentEntry
                                 CType(rptAction.Items(RptIndex).FindControl("hidRemarks"), HtmlInputHidden).Value
 
                                 CType(CtrlEdit.FindControl("chkStatus"), HtmlInputCheckBox).Checked = _
-                                IIf(CType(rptAction.Items(RptIndex).FindControl("hidStatus"), HtmlInputHidden).Value = "Y", True, False)
+                                CType(rptAction.Items(RptIndex).FindControl("hidStatus"), HtmlInputHidden).Value = "Y"
                                 CtrlEdit = Nothing
                             End If
                         Next
@@ -237,15 +237,11 @@ Partial Public Class Quality_IncidentEntry
     <System.Web.Services.WebMethod()>
     Public Shared Function GetIncidNo(ByVal paramData As Dictionary(Of String, String)) As String
         Dim IncidentReport As New IncidentReportBLL
-        Dim dtIncInfo As New DataTable
         Dim strResult As String
-        Dim intPgSize As Integer = 1
-        Dim strPtSeqNo As String = ""
 
 
         Try
-            strPtSeqNo = IncidentReport.GetIncidNo()
-            strResult = strPtSeqNo
+            strResult = IncidentReport.GetIncidNo()
         Catch ex As Exception
             Dim gFunc As New GenFunction
             gFunc.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl(), ex, "", "")

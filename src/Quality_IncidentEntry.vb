@@ -22,13 +22,12 @@ Partial Class Quality_IncidentEntry
     ''' </summary>
     Public Sub LoadPreviousEntries()
         Dim RSall As New DataTable
-        Dim INCIDENTNO, status, FoundINC As String
+        Dim INCIDENTNO, status As String
         Dim GenFun As New GenFunction
         Dim oIncidentRptBLL As New IncidentReportBLL
         Dim RSUser As DataTable
         INCIDENTNO = ""
         status = ""
-        FoundINC = ""
         Try
             ' The query string wins only when both INCIDENTNO and status are non-empty. Otherwise
             ' both values come from the hidden fields kept across postbacks. A missing parameter
@@ -36,7 +35,6 @@ Partial Class Quality_IncidentEntry
             If Request("INCIDENTNO") <> "" And Request("status") <> "" Then
                 INCIDENTNO = Request("INCIDENTNO")
                 status = Request("status")
-                FoundINC = ""
             Else
                 INCIDENTNO = hidIncNo.Value
                 status = hdnStatus.Value
@@ -64,9 +62,8 @@ Partial Class Quality_IncidentEntry
                 If IsDBNull(datarow("IRD_DATE")) = False Then
 
                     Dim DateforTime As Date = datarow("IRD_DATE")
-                    Dim strIrdDate As String = DateforTime.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
 
-                    Me.txtIncdDate.Value = strIrdDate
+                    Me.txtIncdDate.Value = DateforTime.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
 
                 End If
                 If IsDBNull(datarow("HLC_LOCATION")) = False Then
@@ -218,8 +215,7 @@ Partial Class Quality_IncidentEntry
 
                 If IsDBNull(datarow("IRD_REPORTEDDATE")) = False Then
                     Dim DateforTime As Date = datarow("IRD_REPORTEDDATE")
-                    Dim strIrdDate As String = DateforTime.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
-                    Me.txtRepDate.Value = strIrdDate
+                    Me.txtRepDate.Value = DateforTime.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
                 End If
 
                 '-Ends
@@ -282,8 +278,7 @@ Partial Class Quality_IncidentEntry
 
                 If IsDBNull(datarow("IRD_HODDATE")) = False Then
                     Dim DateforTime As Date = datarow("IRD_HODDATE")
-                    Dim strIrdDate As String = DateforTime.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
-                    Me.txtHodDate.Value = strIrdDate
+                    Me.txtHodDate.Value = DateforTime.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
 
                 Else
                     ' With no HOD date stored, the current time is shown instead.
@@ -317,9 +312,8 @@ Partial Class Quality_IncidentEntry
                 If IsDBNull(datarow("IRD_RECVDDATETIME")) = False Then
 
                     Dim DateforTime As Date = datarow("IRD_RECVDDATETIME")
-                    Dim strIrdDate As String = DateforTime.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
 
-                    Me.txtQAdateTime.Value = strIrdDate
+                    Me.txtQAdateTime.Value = DateforTime.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
                 Else
                     txtQAdateTime.Value = strDate
                 End If
@@ -376,13 +370,11 @@ Partial Class Quality_IncidentEntry
                     ' The event date falls back to the incident date. If both are null, the field
                     ' keeps its previous value.
                     Dim DateforTime As Date = datarow("IRD_EVENTDATE")
-                    Dim strIrdDate As String = DateforTime.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
-                    Me.txtEventDate.Value = strIrdDate
+                    Me.txtEventDate.Value = DateforTime.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
                 ElseIf IsDBNull(datarow("IRD_DATE")) = False Then
 
                     Dim DateforTime As Date = datarow("IRD_DATE")
-                    Dim strIrdDate As String = DateforTime.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
-                    Me.txtEventDate.Value = strIrdDate
+                    Me.txtEventDate.Value = DateforTime.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
 
                 End If
                 If IsDBNull(datarow("IRC_REFERENCE")) = False Then
@@ -392,8 +384,7 @@ Partial Class Quality_IncidentEntry
                 End If
                 If IsDBNull(datarow("IRD_RCADATE")) = False Then
                     Dim DateforTime As Date = datarow("IRD_RCADATE")
-                    Dim strIrdDate As String = DateforTime.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
-                    Me.txtRCAdate.Value = strIrdDate
+                    Me.txtRCAdate.Value = DateforTime.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
                 Else
                     ' An RCA date that was never saved defaults to the current time.
                     txtRCAdate.Value = strDate
@@ -443,8 +434,7 @@ Partial Class Quality_IncidentEntry
                 End If
                 If IsDBNull(datarow("IRD_VERIFIEDDATE")) = False Then
                     Dim DateforTime As Date = datarow("IRD_VERIFIEDDATE")
-                    Dim strIrdDate As String = DateforTime.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
-                    Me.txtVerifyDate.Value = strIrdDate
+                    Me.txtVerifyDate.Value = DateforTime.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture)
                 Else
                     ' Verification with no stored date defaults to the current time.
                     txtVerifyDate.Value = strDate

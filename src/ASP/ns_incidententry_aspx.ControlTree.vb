@@ -5,7 +5,6 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlform1() As System.Web.UI.HtmlControls.HtmlForm
-            Dim result As System.Web.UI.HtmlControls.HtmlForm
             Dim formControl As System.Web.UI.HtmlControls.HtmlForm = New System.Web.UI.HtmlControls.HtmlForm()
             ' The form1 field is set before its children are built, so later page code reaches
             ' this same form instance.
@@ -29,8 +28,7 @@ Namespace ASP
             ' The calling-page div and iframe are plain markup, not server controls, so server
             ' code cannot find them by ID. This text must be kept in step with the .aspx.
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "    <div id=""CallingPage"" style=""display: none; z-index: 20000;"">" & vbCrLf & "        <iframe id=""CallingPageDiv"" style=""width: 700px; height: 600px; border: 0px; display: none;" & vbCrLf & "            z-index: 200000;""></iframe>" & vbCrLf & "    </div>" & vbCrLf & "    "))
-            result = formControl
-            Return result
+            Return formControl
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -64,8 +62,7 @@ Namespace ASP
         Public Overrides Function GetTypeHashCode() As Integer
             ' This fixed value is used when checking posted view state, so it must stay the same
             ' across requests.
-            Dim hashCode As Integer = -493137722
-            Return hashCode
+            Return -493137722
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
